@@ -116,5 +116,41 @@ namespace Audio_Data_Burner_AX
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall), DispId(-552)]
         public virtual extern void ShowAboutBox();
+        [DispId(1073938432)]
+        public virtual extern string VolumeID { [MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+        [DispId(1073938433)]
+        public virtual extern string SystemID { [MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+        [DispId(1073938434)]
+        public virtual extern string PublisherID { [MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+        [DispId(1073938435)]
+        public virtual extern string AppID { [MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+        [DispId(1073938436)]
+        public virtual extern bool EjectAfterWrite { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: In] set; }
+        public virtual extern event __cAudioDataBurner_ClosingSessionEventHandler ClosingSession;
+        public virtual extern event __cAudioDataBurner_FinishedEventHandler Finished;
+        public virtual extern event __cAudioDataBurner_StartBurningEventHandler StartBurning;
+        public virtual extern event __cAudioDataBurner_BurnProgressEventHandler BurnProgress;
+        public virtual extern event __cAudioDataBurner_ErrorEventHandler Error;
+    }
+}
+
+namespace Audio_Data_Burner_AX
+{
+    using System;
+    using System.Runtime.InteropServices;
+
+    /// <summary>
+    /// Managed view of the __cAudioDataBurner source interface: each event is added and removed
+    /// through __cAudioDataBurner_EventProvider, which advises a sink on the component's
+    /// connection point.
+    /// </summary>
+    [ComEventInterface(typeof(__cAudioDataBurner), typeof(__cAudioDataBurner_EventProvider)), TypeLibType((short) 0x10), ComVisible(false)]
+    public interface __cAudioDataBurner_Event
+    {
+        event __cAudioDataBurner_ClosingSessionEventHandler ClosingSession;
+        event __cAudioDataBurner_FinishedEventHandler Finished;
+        event __cAudioDataBurner_StartBurningEventHandler StartBurning;
+        event __cAudioDataBurner_BurnProgressEventHandler BurnProgress;
+        event __cAudioDataBurner_ErrorEventHandler Error;
     }
 }
