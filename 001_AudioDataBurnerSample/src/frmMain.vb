@@ -58,6 +58,14 @@ Friend Class frmMain
 		cAudioDataBurner1.About()
 	End Sub
 	
+	Private Sub cmdAddFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+		dlg.Filter = "Audio files (*.mp3;*.wav;*.wma;*.ogg;*.ape)|*.mp3;*.wav;*.wma;*.ogg;*.ape"
+		dlg.ShowOpen()
+		' A cancelled dialog leaves FileName empty.
+		If dlg.FileName = "" Then Exit Sub
+		If cAudioDataBurner1.FileAdd(dlg.FileName) Then lstFiles.ListItems.Add( ,  , dlg.FileName)
+	End Sub
+	
 	Private Sub cmdBurn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBurn.Click
 		cAudioDataBurner1.VolumeID = "MP3 CD Burner"
 		cAudioDataBurner1.SystemID = "CDFS"
@@ -73,23 +81,38 @@ Friend Class frmMain
 	End Sub
 	
 	Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
-		cAudioDataBurner1.OpenDrive(Strings.Left(VB6.GetItemString(cboDrv, cboDrv.SelectedIndex), 1))
+		cAudioDataBurner1.CloseDrive(Strings.Left(VB6.GetItemString(cboDrv, cboDrv.SelectedIndex), 1))
 	End Sub
 	
 	Private Sub cmdDiskSize_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDiskSize.Click
-		MsgBox(cAudioDataBurner1.IsDriveReady(Strings.Left(VB6.GetItemString(cboDrv, cboDrv.SelectedIndex), 1)))
+		MsgBox(cAudioDataBurner1.DiskSize(Strings.Left(VB6.GetItemString(cboDrv, cboDrv.SelectedIndex), 1)))
 	End Sub
 	
 	Private Sub cmdIsEmpty_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdIsEmpty.Click
-		MsgBox(cAudioDataBurner1.IsDriveReady(Strings.Left(VB6.GetItemString(cboDrv, cboDrv.SelectedIndex), 1)))
+		MsgBox(cAudioDataBurner1.IsEmptyMedia(Strings.Left(VB6.GetItemString(cboDrv, cboDrv.SelectedIndex), 1)))
 	End Sub
 	
 	Private Sub cmdOpenCD_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOpenCD.Click
 		cAudioDataBurner1.OpenDrive(Strings.Left(VB6.GetItemString(cboDrv, cboDrv.SelectedIndex), 1))
 	End Sub
 	
+	Private Sub cmdOpenCloseDoor_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOpenCloseDoor.Click
+		Dim Drv As String
+		Drv = Strings.Left(VB6.GetItemString(cboDrv, cboDrv.SelectedIndex), 1)
+		If cAudioDataBurner1.IsDriveOpened(Drv) Then
+			cAudioDataBurner1.CloseDrive(Drv)
+		Else
+			cAudioDataBurner1.OpenDrive(Drv)
+		End If
+	End Sub
+	
 	Private Sub cmdRegistration_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRegistration.Click
 		cAudioDataBurner1.DisplayRegistration()
+	End Sub
+	
+	Private Sub cmdRemFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRemFile.Click
+		If lstFiles.SelectedItem Is Nothing Then Exit Sub
+		If cAudioDataBurner1.FileRemove(lstFiles.SelectedItem.Text) Then lstFiles.ListItems.Remove(lstFiles.SelectedItem.Index)
 	End Sub
 	
 	Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
