@@ -61,8 +61,6 @@ Friend Class frmMain
 	Private Sub cmdAddFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 		dlg.Filter = "Audio files (*.mp3;*.wav;*.wma;*.ogg;*.ape)|*.mp3;*.wav;*.wma;*.ogg;*.ape"
 		dlg.ShowOpen()
-		' A cancelled dialog leaves FileName empty.
-		If dlg.FileName = "" Then Exit Sub
 		If cAudioDataBurner1.FileAdd(dlg.FileName) Then lstFiles.ListItems.Add( ,  , dlg.FileName)
 	End Sub
 	
