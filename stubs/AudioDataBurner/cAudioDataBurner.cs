@@ -60,9 +60,7 @@ namespace AudioDataBurnerStub
 
         public int GetCdsX()
         {
-            string root = Environment.GetEnvironmentVariable("BURNER_DRIVES");
-            cds = string.IsNullOrEmpty(root) || !Directory.Exists(root) ? new string[0]
-                : Directory.GetDirectories(root).Select(Path.GetFileName).OrderBy(name => name, StringComparer.Ordinal).ToArray();
+            cds = Writers().Select(Path.GetFileName).ToArray();
             return cds.Length;
         }
 
@@ -236,15 +234,19 @@ namespace AudioDataBurnerStub
             return false;
         }
 
+        /// <summary>The writers' folders, in the order of their names.</summary>
+        private static string[] Writers()
+        {
+            string root = Environment.GetEnvironmentVariable("BURNER_DRIVES");
+            return string.IsNullOrEmpty(root) || !Directory.Exists(root) ? new string[0]
+                : Directory.GetDirectories(root).OrderBy(dir => dir, StringComparer.Ordinal).ToArray();
+        }
+
         /// <summary>The folder of the writer with this drive letter, or null.</summary>
         private static string Writer(string sDrvID)
         {
-            string root = Environment.GetEnvironmentVariable("BURNER_DRIVES");
-            if (string.IsNullOrEmpty(root) || !Directory.Exists(root) || string.IsNullOrEmpty(sDrvID))
-            {
-                return null;
-            }
-            return Directory.GetDirectories(root).FirstOrDefault(dir => Path.GetFileName(dir).StartsWith(sDrvID, StringComparison.OrdinalIgnoreCase));
+            return string.IsNullOrEmpty(sDrvID) ? null
+                : Writers().FirstOrDefault(dir => Path.GetFileName(dir).StartsWith(sDrvID, StringComparison.OrdinalIgnoreCase));
         }
 
         private static int[] Speeds(string writer)
