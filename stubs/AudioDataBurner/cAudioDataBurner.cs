@@ -140,7 +140,7 @@ namespace AudioDataBurnerStub
             {
                 return Fail(ErrBurning, "A disc is being burned already.");
             }
-            if (writer == null || openTrays.Contains(writer))
+            if (!IsDriveReady(sDrvID))
             {
                 return Fail(ErrNotReady, "The drive is not ready.");
             }
@@ -148,7 +148,7 @@ namespace AudioDataBurnerStub
             {
                 return Fail(ErrNoFiles, "There are no files to burn.");
             }
-            if (DiscFiles(writer).Any())
+            if (!IsEmptyMedia(sDrvID))
             {
                 return Fail(ErrNotBlank, "The disc in the drive is not blank.");
             }
