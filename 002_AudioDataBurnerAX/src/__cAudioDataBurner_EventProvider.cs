@@ -394,8 +394,8 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
     }
     public void Dispose()
     {
-        // Runs the finalizer's cleanup now. SuppressFinalize then keeps the garbage collector from
-        // running it a second time.
+        // Runs the cleanup now. Finalize() is an ordinary method here, not a destructor, so C#
+        // lets Dispose call it and the garbage collector never runs it a second time.
         this.Finalize();
         System.GC.SuppressFinalize(this);
     }
