@@ -16,7 +16,7 @@ namespace Audio_Data_Burner_AX
     /// cAudioDataBurner()" and get a cAudioDataBurnerClass instance; the Guid must match the type
     /// library or activation fails.
     /// </summary>
-    [ComImport, CoClass(typeof(cAudioDataBurnerClass)), Guid("0D209E87-B6FE-4748-9314-5BC370F195D4"), CompilerGenerated, TypeLibType((short) 0x1010)]
+    [ComImport, CoClass(typeof(cAudioDataBurnerClass)), Guid("0D209E87-B6FE-4748-9314-5BC370F195D4"), CompilerGenerated, TypeLibType(TypeLibTypeFlags.FDispatchable | TypeLibTypeFlags.FHidden)]
     public interface cAudioDataBurner : _cAudioDataBurner
     {
     }
@@ -40,7 +40,7 @@ namespace Audio_Data_Burner_AX
     /// to the component, so there are no managed bodies to change. ComSourceInterfaces exposes the
     /// __cAudioDataBurner events, whose string ends in a double null as that attribute requires.
     /// </summary>
-    [ComImport, ComSourceInterfaces("Audio_Data_Burner_AX.__cAudioDataBurner\0\0"), Guid("C7B60F29-7A74-4319-9AB4-7AE4C511CA37"), TypeLibType((short) 0x20), ClassInterface((short) 0)]
+    [ComImport, ComSourceInterfaces("Audio_Data_Burner_AX.__cAudioDataBurner\0\0"), Guid("C7B60F29-7A74-4319-9AB4-7AE4C511CA37"), TypeLibType(TypeLibTypeFlags.FControl), ClassInterface(ClassInterfaceType.None)]
     public class cAudioDataBurnerClass : _cAudioDataBurner, cAudioDataBurner, __cAudioDataBurner_Event
     {
         [MethodImpl(MethodImplOptions.InternalCall), DispId(1610809351)]
@@ -144,7 +144,7 @@ namespace Audio_Data_Burner_AX
     /// through __cAudioDataBurner_EventProvider, which advises a sink on the component's
     /// connection point.
     /// </summary>
-    [ComEventInterface(typeof(__cAudioDataBurner), typeof(__cAudioDataBurner_EventProvider)), TypeLibType((short) 0x10), ComVisible(false)]
+    [ComEventInterface(typeof(__cAudioDataBurner), typeof(__cAudioDataBurner_EventProvider)), TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
     public interface __cAudioDataBurner_Event
     {
         event __cAudioDataBurner_ClosingSessionEventHandler ClosingSession;
