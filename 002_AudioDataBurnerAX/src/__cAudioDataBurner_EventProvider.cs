@@ -78,9 +78,9 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
             // either state does nothing.
             if ((this.m_aEventSinkHelpers != null))
             {
-                int tmpIndex = this.m_aEventSinkHelpers.Count;
+                int tmpCount = this.m_aEventSinkHelpers.Count;
                 int i = 0;
-                if ((0 < tmpIndex))
+                if ((0 < tmpCount))
                 {
                     do
                     {
@@ -95,10 +95,10 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                             // twice needs two removes. If no handler matches, nothing changes.
                             this.m_aEventSinkHelpers.RemoveAt(i);
                             this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
-                            // Count was taken before RemoveAt, so 1 < tmpIndex means other
-                            // subscriptions remain: with three registered, tmpIndex is 3, two are
+                            // Count was taken before RemoveAt, so 1 < tmpCount means other
+                            // subscriptions remain: with three registered, tmpCount is 3, two are
                             // left, and the connection point must stay open for them.
-                            if ((1 < tmpIndex))
+                            if ((1 < tmpCount))
                             {
                                 break;
                             }
@@ -112,7 +112,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                         }
                         i = (i + 1);
                     }
-                    while ((i < tmpIndex));
+                    while ((i < tmpCount));
                 }
             }
         }
@@ -153,9 +153,9 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
         {
             if ((this.m_aEventSinkHelpers != null))
             {
-                int tmpIndex = this.m_aEventSinkHelpers.Count;
+                int tmpCount = this.m_aEventSinkHelpers.Count;
                 int i = 0;
-                if ((0 < tmpIndex))
+                if ((0 < tmpCount))
                 {
                     do
                     {
@@ -167,7 +167,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                             this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
                             // Same rule as ClosingSession: the connection is released only when
                             // this was the last subscription of any event.
-                            if ((1 < tmpIndex))
+                            if ((1 < tmpCount))
                             {
                                 break;
                             }
@@ -178,7 +178,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                         }
                         i = (i + 1);
                     }
-                    while ((i < tmpIndex));
+                    while ((i < tmpCount));
                 }
             }
         }
@@ -218,9 +218,9 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
         {
             if ((this.m_aEventSinkHelpers != null))
             {
-                int tmpIndex = this.m_aEventSinkHelpers.Count;
+                int tmpCount = this.m_aEventSinkHelpers.Count;
                 int i = 0;
-                if ((0 < tmpIndex))
+                if ((0 < tmpCount))
                 {
                     do
                     {
@@ -232,7 +232,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                             this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
                             // The connection is released only when no subscription of any kind
                             // remains.
-                            if ((1 < tmpIndex))
+                            if ((1 < tmpCount))
                             {
                                 break;
                             }
@@ -243,7 +243,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                         }
                         i = (i + 1);
                     }
-                    while ((i < tmpIndex));
+                    while ((i < tmpCount));
                 }
             }
         }
@@ -283,9 +283,9 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
         {
             if ((this.m_aEventSinkHelpers != null))
             {
-                int tmpIndex = this.m_aEventSinkHelpers.Count;
+                int tmpCount = this.m_aEventSinkHelpers.Count;
                 int i = 0;
-                if ((0 < tmpIndex))
+                if ((0 < tmpCount))
                 {
                     do
                     {
@@ -297,7 +297,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                             this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
                             // The connection is released only when no subscription of any kind
                             // remains.
-                            if ((1 < tmpIndex))
+                            if ((1 < tmpCount))
                             {
                                 break;
                             }
@@ -308,7 +308,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                         }
                         i = (i + 1);
                     }
-                    while ((i < tmpIndex));
+                    while ((i < tmpCount));
                 }
             }
         }
@@ -348,9 +348,9 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
         {
             if ((this.m_aEventSinkHelpers != null))
             {
-                int tmpIndex = this.m_aEventSinkHelpers.Count;
+                int tmpCount = this.m_aEventSinkHelpers.Count;
                 int i = 0;
-                if ((0 < tmpIndex))
+                if ((0 < tmpCount))
                 {
                     do
                     {
@@ -362,7 +362,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                             this.m_ConnectionPoint.Unadvise(tmpSink.m_dwCookie);
                             // The connection is released only when no subscription of any kind
                             // remains.
-                            if ((1 < tmpIndex))
+                            if ((1 < tmpCount))
                             {
                                 break;
                             }
@@ -373,7 +373,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                         }
                         i = (i + 1);
                     }
-                    while ((i < tmpIndex));
+                    while ((i < tmpCount));
                 }
             }
         }
