@@ -12,7 +12,6 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
     
     private void Init()
     {
-        System.Runtime.InteropServices.ComTypes.IConnectionPoint tmpConnectionPoint = null;
         System.Guid tmpGuid = new System.Guid(new byte[] {
                     101,
                     22,
@@ -32,8 +31,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                     222});
         // The container returns the connection point for the component's event interface,
         // identified by this GUID.
-        this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out tmpConnectionPoint);
-        this.m_ConnectionPoint = tmpConnectionPoint;
+        this.m_ConnectionPointContainer.FindConnectionPoint(ref tmpGuid, out this.m_ConnectionPoint);
         // A fresh list is created on every Init. Init runs only while the connection point is
         // null, so no live subscriptions are lost.
         this.m_aEventSinkHelpers = new System.Collections.ArrayList();
@@ -53,11 +51,9 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                 Init();
             }
             __cAudioDataBurner_SinkHelper tmpSinkHelper = new __cAudioDataBurner_SinkHelper();
-            int tmpCookie = 0;
             // Each subscription gets its own sink helper and its own Advise call. The returned
             // cookie is kept so remove can Unadvise exactly this sink.
-            this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-            tmpSinkHelper.m_dwCookie = tmpCookie;
+            this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
             tmpSinkHelper.m_ClosingSessionDelegate = handler;
             // The helper is added only after Advise succeeds, so a failed Advise leaves the list
             // unchanged.
@@ -134,9 +130,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                 Init();
             }
             __cAudioDataBurner_SinkHelper tmpSinkHelper = new __cAudioDataBurner_SinkHelper();
-            int tmpCookie = 0;
-            this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-            tmpSinkHelper.m_dwCookie = tmpCookie;
+            this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
             tmpSinkHelper.m_FinishedDelegate = handler;
             this.m_aEventSinkHelpers.Add(tmpSinkHelper);
         }
@@ -199,9 +193,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                 Init();
             }
             __cAudioDataBurner_SinkHelper tmpSinkHelper = new __cAudioDataBurner_SinkHelper();
-            int tmpCookie = 0;
-            this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-            tmpSinkHelper.m_dwCookie = tmpCookie;
+            this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
             tmpSinkHelper.m_StartBurningDelegate = handler;
             this.m_aEventSinkHelpers.Add(tmpSinkHelper);
         }
@@ -264,9 +256,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                 Init();
             }
             __cAudioDataBurner_SinkHelper tmpSinkHelper = new __cAudioDataBurner_SinkHelper();
-            int tmpCookie = 0;
-            this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-            tmpSinkHelper.m_dwCookie = tmpCookie;
+            this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
             tmpSinkHelper.m_BurnProgressDelegate = handler;
             this.m_aEventSinkHelpers.Add(tmpSinkHelper);
         }
@@ -329,9 +319,7 @@ internal sealed partial class __cAudioDataBurner_EventProvider :
                 Init();
             }
             __cAudioDataBurner_SinkHelper tmpSinkHelper = new __cAudioDataBurner_SinkHelper();
-            int tmpCookie = 0;
-            this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpCookie);
-            tmpSinkHelper.m_dwCookie = tmpCookie;
+            this.m_ConnectionPoint.Advise(tmpSinkHelper, out tmpSinkHelper.m_dwCookie);
             tmpSinkHelper.m_ErrorDelegate = handler;
             this.m_aEventSinkHelpers.Add(tmpSinkHelper);
         }
