@@ -159,7 +159,7 @@ Friend Class frmMain
 	End Sub
 	
 	Private Sub cAudioDataBurner1_BurnProgress(ByVal eventSender As System.Object, ByVal eventArgs As AxAudio_Data_Burner_AX.__cAudioDataBurner_BurnProgressEvent) Handles cAudioDataBurner1.BurnProgress
-		prg.Value = CSng(eventArgs.nPercent)
+		prg.Value = eventArgs.nPercent
 	End Sub
 	
 	Private Sub cAudioDataBurner1_ClosingSession(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cAudioDataBurner1.ClosingSession
